@@ -7,6 +7,7 @@ Imports System.Data.Linq.Mapping
 ''' the three references has an ID column and an entity link. Once a link is loaded or assigned, the
 ''' two stay in step only through the link property.
 ''' </summary>
+<Table(Name:="dbo.EvaluationAnalyteRange")> _
 Public Class EvaluationAnalyteRange
     Implements INotifyPropertyChanging, INotifyPropertyChanged
 

@@ -204,6 +204,8 @@ Public Class LabTestPrelogged
 
        Private _RecommendationSoilMates As EntitySet(Of RecommendationSoilMate)
 
+       Private _LabTestGPs As EntitySet(Of LabTestGP)
+
        Private _LabTest As EntityRef(Of LabTest)
 
        Private _LabTestPrelogged As EntityRef(Of LabTestPrelogged)
@@ -229,6 +231,7 @@ Public Class LabTestPrelogged
 		Me._LabTestPreloggeds = New EntitySet(Of LabTestPrelogged)(AddressOf Me.attach_LabTestPreloggeds, AddressOf Me.detach_LabTestPreloggeds)
 		Me._LabTestPreloggedPaddocks = New EntitySet(Of LabTestPreloggedPaddock)(AddressOf Me.attach_LabTestPreloggedPaddocks, AddressOf Me.detach_LabTestPreloggedPaddocks)
 		Me._RecommendationSoilMates = New EntitySet(Of RecommendationSoilMate)(AddressOf Me.attach_RecommendationSoilMates, AddressOf Me.detach_RecommendationSoilMates)
+		Me._LabTestGPs = New EntitySet(Of LabTestGP)(AddressOf Me.attach_LabTestGPs, AddressOf Me.detach_LabTestGPs)
 		' CType of Nothing to a structure yields its default, an empty reference with nothing
 		' loaded.
 		Me._LabTest = CType(Nothing, EntityRef(Of LabTest))
@@ -1657,6 +1660,16 @@ Public Class LabTestPrelogged
            End Set
        End Property
 
+       <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="LabTestPrelogged_LabTestGP", Storage:="_LabTestGPs", ThisKey:="LabTestPreloggedID", OtherKey:="LabTestPreloggedID")> _
+       Public Property LabTestGPs() As EntitySet(Of LabTestGP)
+           Get
+               Return Me._LabTestGPs
+           End Get
+           Set(ByVal value As EntitySet(Of LabTestGP))
+               Me._LabTestGPs.Assign(value)
+           End Set
+       End Property
+
        <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="LabTest_LabTestPrelogged", Storage:="_LabTest", ThisKey:="LabTestID", OtherKey:="LabTestID", IsForeignKey:=True)> _
        Public Property LabTest() As LabTest
            Get
@@ -1947,6 +1960,16 @@ Public Class LabTestPrelogged
        ''' not deleted here.
        ''' </summary>
        Private Sub detach_RecommendationSoilMates(ByVal entity As RecommendationSoilMate)
+           Me.SendPropertyChanging()
+           entity.LabTestPrelogged = Nothing
+       End Sub
+
+       Private Sub attach_LabTestGPs(ByVal entity As LabTestGP)
+           Me.SendPropertyChanging()
+           entity.LabTestPrelogged = Me
+       End Sub
+
+       Private Sub detach_LabTestGPs(ByVal entity As LabTestGP)
            Me.SendPropertyChanging()
            entity.LabTestPrelogged = Nothing
        End Sub

@@ -62,6 +62,10 @@ Public Class Ref_Analyte
 	
 	Private _EvaluationAnalyteRanges As EntitySet(Of EvaluationAnalyteRange)
 	
+	Private _EnterpriseAnalytes As EntitySet(Of EnterpriseAnalyte)
+	
+	Private _EnterpriseAnalytes1 As EntitySet(Of EnterpriseAnalyte)
+	
 	Private _Ref_Nutrient As EntityRef(Of Ref_Nutrient)
 	
 	''' <summary>
@@ -83,6 +87,8 @@ Public Class Ref_Analyte
 		Me._Ref_LabCalcAnalytes = New EntitySet(Of Ref_LabCalcAnalyte)(AddressOf Me.attach_Ref_LabCalcAnalytes, AddressOf Me.detach_Ref_LabCalcAnalytes)
 		Me._RecommendationEvaluationAnalytes = New EntitySet(Of RecommendationEvaluationAnalyte)(AddressOf Me.attach_RecommendationEvaluationAnalytes, AddressOf Me.detach_RecommendationEvaluationAnalytes)
 		Me._EvaluationAnalyteRanges = New EntitySet(Of EvaluationAnalyteRange)(AddressOf Me.attach_EvaluationAnalyteRanges, AddressOf Me.detach_EvaluationAnalyteRanges)
+		Me._EnterpriseAnalytes = New EntitySet(Of EnterpriseAnalyte)(AddressOf Me.attach_EnterpriseAnalytes, AddressOf Me.detach_EnterpriseAnalytes)
+		Me._EnterpriseAnalytes1 = New EntitySet(Of EnterpriseAnalyte)(AddressOf Me.attach_EnterpriseAnalytes1, AddressOf Me.detach_EnterpriseAnalytes1)
 		Me._Ref_Nutrient = New EntityRef(Of Ref_Nutrient)()
 	End Sub
 	
@@ -389,6 +395,26 @@ Public Class Ref_Analyte
 		End Set
 	End Property
 	
+	<Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="Ref_Analyte_EnterpriseAnalyte", Storage:="_EnterpriseAnalytes", ThisKey:="AnalyteID", OtherKey:="AnalyteID")>  _
+	Public Property EnterpriseAnalytes() As EntitySet(Of EnterpriseAnalyte)
+		Get
+			Return Me._EnterpriseAnalytes
+		End Get
+		Set
+			Me._EnterpriseAnalytes.Assign(value)
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="Ref_Analyte_EnterpriseAnalyte1", Storage:="_EnterpriseAnalytes1", ThisKey:="AnalyteID", OtherKey:="AssociatedAnalyteID")>  _
+	Public Property EnterpriseAnalytes1() As EntitySet(Of EnterpriseAnalyte)
+		Get
+			Return Me._EnterpriseAnalytes1
+		End Get
+		Set
+			Me._EnterpriseAnalytes1.Assign(value)
+		End Set
+	End Property
+	
 	''' <summary>
 	''' IsForeignKey marks NutrientID as the key on this side. The nutrient's Ref_Analytes
 	''' collection is kept in step by the setter below.
@@ -574,5 +600,25 @@ Public Class Ref_Analyte
 	Private Sub detach_EvaluationAnalyteRanges(ByVal entity As EvaluationAnalyteRange)
 		Me.SendPropertyChanging
 		entity.Ref_Analyte = Nothing
+	End Sub
+	
+	Private Sub attach_EnterpriseAnalytes(ByVal entity As EnterpriseAnalyte)
+		Me.SendPropertyChanging
+		entity.Ref_Analyte = Me
+	End Sub
+	
+	Private Sub detach_EnterpriseAnalytes(ByVal entity As EnterpriseAnalyte)
+		Me.SendPropertyChanging
+		entity.Ref_Analyte = Nothing
+	End Sub
+	
+	Private Sub attach_EnterpriseAnalytes1(ByVal entity As EnterpriseAnalyte)
+		Me.SendPropertyChanging
+		entity.Ref_Analyte1 = Me
+	End Sub
+	
+	Private Sub detach_EnterpriseAnalytes1(ByVal entity As EnterpriseAnalyte)
+		Me.SendPropertyChanging
+		entity.Ref_Analyte1 = Nothing
 	End Sub
 End Class

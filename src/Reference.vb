@@ -447,7 +447,7 @@ Public Class Ref_LabCalc
             If (String.Equals(Me._Enum, value) = False) Then
                 Me.SendPropertyChanging()
                 Me._Enum = value
-                Me.SendPropertyChanged("[Enum]")
+                Me.SendPropertyChanged("Enum")
             End If
         End Set
     End Property

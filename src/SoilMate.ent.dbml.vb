@@ -39,6 +39,8 @@ Public Class Enterprise
 	
 	Private _CropLocations As EntitySet(Of CropLocation)
 	
+	Private _EnterpriseAnalytes As EntitySet(Of EnterpriseAnalyte)
+	
 	Public Sub New()
 		MyBase.New
 		' Each set gets attach and detach handlers, so adding or removing a child also sets or
@@ -48,6 +50,7 @@ Public Class Enterprise
 		Me._RALVATEC_Blends = New EntitySet(Of RALVATEC_Blend)(AddressOf Me.attach_RALVATEC_Blends, AddressOf Me.detach_RALVATEC_Blends)
 		Me._EvaluationEnterprises = New EntitySet(Of EvaluationEnterprise)(AddressOf Me.attach_EvaluationEnterprises, AddressOf Me.detach_EvaluationEnterprises)
 		Me._CropLocations = New EntitySet(Of CropLocation)(AddressOf Me.attach_CropLocations, AddressOf Me.detach_CropLocations)
+		Me._EnterpriseAnalytes = New EntitySet(Of EnterpriseAnalyte)(AddressOf Me.attach_EnterpriseAnalytes, AddressOf Me.detach_EnterpriseAnalytes)
 	End Sub
 	
 	''' <summary>
@@ -190,6 +193,16 @@ Public Class Enterprise
 		End Set
 	End Property
 	
+	<Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="Enterprise_EnterpriseAnalyte", Storage:="_EnterpriseAnalytes", ThisKey:="EnterpriseID", OtherKey:="EnterpriseID")>  _
+	Public Property EnterpriseAnalytes() As EntitySet(Of EnterpriseAnalyte)
+		Get
+			Return Me._EnterpriseAnalytes
+		End Get
+		Set
+			Me._EnterpriseAnalytes.Assign(value)
+		End Set
+	End Property
+	
 	Public Event PropertyChanging As PropertyChangingEventHandler Implements System.ComponentModel.INotifyPropertyChanging.PropertyChanging
 	
 	Public Event PropertyChanged As PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
@@ -264,6 +277,16 @@ Public Class Enterprise
 	End Sub
 	
 	Private Sub detach_CropLocations(ByVal entity As CropLocation)
+		Me.SendPropertyChanging
+		entity.Enterprise = Nothing
+	End Sub
+	
+	Private Sub attach_EnterpriseAnalytes(ByVal entity As EnterpriseAnalyte)
+		Me.SendPropertyChanging
+		entity.Enterprise = Me
+	End Sub
+	
+	Private Sub detach_EnterpriseAnalytes(ByVal entity As EnterpriseAnalyte)
 		Me.SendPropertyChanging
 		entity.Enterprise = Nothing
 	End Sub
