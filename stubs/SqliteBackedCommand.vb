@@ -106,7 +106,7 @@ Public Class SqliteBackedCommand
         Dim procedure As Match = Regex.Match(sql, "^EXEC @RETURN_VALUE = \[SP_PO_List_Status\] @pPoNo = (@\w+)\s*$")
         If procedure.Success Then Return procedure.Result(PoListStatus)
         Dim statements As New List(Of String)
-        For Each statement As String In Regex.Split(sql, "(?m)^(?=(?:SET|CREATE|ALTER|INSERT|UPDATE|DELETE|SELECT|EXEC|DECLARE)\b)")
+        For Each statement As String In Regex.Split(sql, "(?m)^(?=(?:SET ARITHABORT|CREATE|ALTER|INSERT|UPDATE|DELETE|SELECT|EXEC|DECLARE)\b)")
             statements.AddRange(ToSqliteStatements(statement.Trim()))
         Next
         Return String.Join(";" & vbLf, statements)
