@@ -660,6 +660,24 @@ Partial Public Class SoilMate_LinqDataContext
 		End Get
 	End Property
 	
+	Public ReadOnly Property EnterpriseAnalytes() As System.Data.Linq.Table(Of EnterpriseAnalyte)
+		Get
+			Return Me.GetTable(Of EnterpriseAnalyte)
+		End Get
+	End Property
+	
+	Public ReadOnly Property LabTestGPs() As System.Data.Linq.Table(Of LabTestGP)
+		Get
+			Return Me.GetTable(Of LabTestGP)
+		End Get
+	End Property
+	
+	Public ReadOnly Property AdviserLocations() As System.Data.Linq.Table(Of AdviserLocation)
+		Get
+			Return Me.GetTable(Of AdviserLocation)
+		End Get
+	End Property
+	
 	<System.Data.Linq.Mapping.FunctionAttribute(Name:="dbo.SP_PO_List_Status")>  _
 	Public Function SP_PO_List_Status(<System.Data.Linq.Mapping.ParameterAttribute(DbType:="VarChar(20)")> ByVal pPoNo As String) As System.Data.Linq.ISingleResult(Of SP_PO_List_StatusResult)
 		Dim result As System.Data.Linq.IExecuteResult = Me.ExecuteMethodCall(Me, CType(System.Reflection.MethodInfo.GetCurrentMethod,System.Reflection.MethodInfo), pPoNo)
