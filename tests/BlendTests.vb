@@ -1,0 +1,71 @@
+' Job 8: an enterprise's fertiliser blends, ingredients, components and other blends.
+Public Class BlendTests
+
+    <Fact>
+    Public Sub BlendsAndProductsSaveReloadNavigateChangeAndDelete()
+        Using db As New TestDatabase()
+            Using context = db.Open()
+                Dim grains = Filled(New Enterprise With {.EnterpriseID = 1, .EnterpriseName = "Grains"})
+                Dim supplier = Filled(New RALVATEC_Supplier With {.SupplierName = "Coastal"})
+                Dim nitrogen = Filled(New Ref_Nutrient With {.NutrientID = 1, .NutrientName = "Nitrogen"})
+                Dim phosphorus = Filled(New Ref_Nutrient With {.NutrientID = 2, .NutrientName = "Phosphorus"})
+                Dim n = Filled(New RALVATEC_Component With {.RALVATECComponentID = 1, .ComponentName = "N", .Enterprise = grains,
+                    .Ref_Component = Filled(New Ref_Component With {.ComponentID = 1, .Description = "N", .Ref_Nutrient = nitrogen})})
+                Dim p = Filled(New RALVATEC_Component With {.RALVATECComponentID = 2, .ComponentName = "P", .Enterprise = grains})
+                Dim urea = Filled(New RALVATEC_Ingredient With {.RALVATECIngredientID = 1, .IngredientName = "Urea", .Enterprise = grains})
+                Dim map = Filled(New RALVATEC_Ingredient With {.RALVATECIngredientID = 2, .IngredientName = "MAP", .Enterprise = grains})
+                urea.RALVATEC_IngredientComponents.Add(Filled(New RALVATEC_IngredientComponent With {.RALVATECIngredientComponentID = 1, .RALVATEC_Component = n, .Quantity = 46}))
+                map.RALVATEC_IngredientComponents.Add(Filled(New RALVATEC_IngredientComponent With {.RALVATECIngredientComponentID = 2, .RALVATEC_Component = n, .Quantity = 10}))
+                map.RALVATEC_IngredientComponents.Add(Filled(New RALVATEC_IngredientComponent With {.RALVATECIngredientComponentID = 3, .RALVATEC_Component = p, .Quantity = 22}))
+                Dim blend = Filled(New RALVATEC_Blend With {.RALVATECBlendID = 1, .BlendName = "Starter", .Enterprise = grains, .RALVATEC_Supplier = supplier})
+                blend.RALVATEC_BlendIngredients.Add(Filled(New RALVATEC_BlendIngredient With {.RALVATECBlendIngredientID = 1, .RALVATEC_Ingredient = urea, .IngredientPercent = 60}))
+                blend.RALVATEC_BlendIngredients.Add(Filled(New RALVATEC_BlendIngredient With {.RALVATECBlendIngredientID = 2, .RALVATEC_Ingredient = map, .IngredientPercent = 40}))
+                Dim broadcast = Filled(New RALVATEC_ApplicationType With {.RALVATECApplicationTypeID = 1, .ApplicationTypeName = "Broadcast"})
+                blend.RALVATEC_BlendApplicationTypes.Add(Filled(New RALVATEC_BlendApplicationType With {.RALVATECBlendApplicationTypeID = 1, .RALVATEC_ApplicationType = broadcast}))
+                blend.RALVATEC_BlendApplicationTypes.Add(Filled(New RALVATEC_BlendApplicationType With {.RALVATECBlendApplicationTypeID = 2,
+                    .RALVATEC_ApplicationType = Filled(New RALVATEC_ApplicationType With {.RALVATECApplicationTypeID = 2, .ApplicationTypeName = "Banded"})}))
+                Dim custom = Filled(New OtherBlend With {.OtherBlendName = "Custom", .RALVATEC_ApplicationType = broadcast, .RALVATEC_Supplier = supplier})
+                custom.OtherBlendNutrients.Add(Filled(New OtherBlendNutrient With {.Ref_Nutrient = nitrogen, .NutrientPercent = 20}))
+                custom.OtherBlendNutrients.Add(Filled(New OtherBlendNutrient With {.Ref_Nutrient = phosphorus, .NutrientPercent = 10}))
+                Dim nitrate = Filled(New Ref_Analyte With {.AnalyteID = 1, .AbbrName = "NO3"})
+                Dim ammonium = Filled(New Ref_Analyte With {.AnalyteID = 2, .AbbrName = "NH4"})
+                grains.EnterpriseAnalytes.Add(Filled(New EnterpriseAnalyte With {.EnterpriseAnalyteID = 1, .Ref_Analyte = nitrate, .Ref_Analyte1 = ammonium}))
+                grains.EnterpriseAnalytes.Add(Filled(New EnterpriseAnalyte With {.EnterpriseAnalyteID = 2, .Ref_Analyte = ammonium}))
+                context.Enterprises.InsertOnSubmit(grains)
+                context.OtherBlends.InsertOnSubmit(custom)
+                context.SubmitChanges()
+            End Using
+            Using context = db.Open()
+                Dim grains = context.Enterprises.Single()
+                Dim blend = grains.RALVATEC_Blends.Single()
+                Assert.Same(grains, blend.Enterprise)
+                Assert.Equal("Coastal", blend.RALVATEC_Supplier.SupplierName)
+                Assert.Equal({"MAP", "Urea"}, blend.RALVATEC_BlendIngredients.Select(Function(i) i.RALVATEC_Ingredient.IngredientName).OrderBy(Function(i) i).ToArray())
+                Dim map = grains.RALVATEC_Ingredients.Single(Function(i) i.IngredientName = "MAP")
+                Assert.Same(blend, map.RALVATEC_BlendIngredients.Single().RALVATEC_Blend)
+                Assert.Equal({"N", "P"}, map.RALVATEC_IngredientComponents.Select(Function(c) c.RALVATEC_Component.ComponentName).OrderBy(Function(c) c).ToArray())
+                Dim n = grains.RALVATEC_Components.Single(Function(c) c.ComponentName = "N")
+                Assert.Equal(2, n.RALVATEC_IngredientComponents.Count)
+                Assert.Equal("Nitrogen", n.Ref_Component.Ref_Nutrient.NutrientName)
+                Assert.Same(n, n.Ref_Component.RALVATEC_Components.Single())
+                Assert.Equal({"Banded", "Broadcast"}, blend.RALVATEC_BlendApplicationTypes.Select(Function(a) a.RALVATEC_ApplicationType.ApplicationTypeName).OrderBy(Function(a) a).ToArray())
+                Dim custom = blend.RALVATEC_Supplier.OtherBlends.Single()
+                Assert.Equal("Broadcast", custom.RALVATEC_ApplicationType.ApplicationTypeName)
+                Assert.Equal({"Nitrogen", "Phosphorus"}, custom.OtherBlendNutrients.Select(Function(o) o.Ref_Nutrient.NutrientName).OrderBy(Function(o) o).ToArray())
+                Assert.Same(custom, context.Ref_Nutrients.Single(Function(r) r.NutrientID = 2).OtherBlendNutrients.Single().OtherBlend)
+                Dim ammonium = context.Ref_Analytes.Single(Function(a) a.AbbrName = "NH4")
+                Assert.Equal(2, ammonium.EnterpriseAnalytes.Single().EnterpriseAnalyteID)
+                Assert.Equal("NO3", ammonium.EnterpriseAnalytes1.Single().Ref_Analyte.AbbrName)
+                Assert.Same(grains, ammonium.EnterpriseAnalytes1.Single().Enterprise)
+                Assert.Equal(2, grains.EnterpriseAnalytes.Count)
+                blend.RALVATEC_BlendIngredients.Single(Function(i) i.RALVATECIngredientID = 1).IngredientPercent = 55
+                context.OtherBlendNutrients.DeleteOnSubmit(custom.OtherBlendNutrients.Single(Function(o) o.NutrientID = 2))
+                context.SubmitChanges()
+            End Using
+            Using context = db.Open()
+                Assert.Equal(55, context.RALVATEC_BlendIngredients.Single(Function(i) i.RALVATECIngredientID = 1).IngredientPercent)
+                Assert.Equal(1, context.OtherBlendNutrients.Single().NutrientID)
+            End Using
+        End Using
+    End Sub
+End Class
