@@ -95,6 +95,7 @@ Public Class SqliteBackedCommand
             If parameter.Direction = ParameterDirection.Input OrElse parameter.Direction = ParameterDirection.InputOutput Then
                 command.Parameters.Add(New SqliteParameter(parameter.ParameterName, If(parameter.Value, DBNull.Value)))
             Else
+                ' The only output parameter LINQ to SQL sends is the procedure's @RETURN_VALUE: 0.
                 parameter.Value = 0
             End If
         Next
