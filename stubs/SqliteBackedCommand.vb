@@ -135,13 +135,10 @@ Public Class SqliteBackedCommand
             statement = Regex.Replace(statement, ",\s*CONSTRAINT \[[^\]]+\] PRIMARY KEY \([^)]*\)", "")
         End If
         Dim version As Match = Regex.Match(statement, "(\[[^\]]+\]) rowversion NOT NULL")
+        result.Add(If(version.Success, statement.Replace(version.Value, version.Value & " DEFAULT (randomblob(8))"), statement))
         If version.Success Then
-            statement = statement.Replace(version.Value, version.Value & " DEFAULT (randomblob(8))")
-            result.Add(statement)
             result.Add(String.Format("CREATE TRIGGER [{0}_rowversion] AFTER UPDATE ON {1} FOR EACH ROW BEGIN " &
                 "UPDATE {1} SET {2} = randomblob(8) WHERE rowid = NEW.rowid; END", table.Trim("["c, "]"c), table, version.Groups(1).Value))
-        Else
-            result.Add(statement)
         End If
         Return result
     End Function
