@@ -8,7 +8,8 @@ Public Class SqliteBackedConnection
     Private _ConnectionString As String
 
     Public Sub New(ByVal databaseFile As String)
-        _ConnectionString = "Data Source=" & databaseFile
+        ' SQLite runs several readers on one connection; saying so lets LINQ to SQL navigate while it reads.
+        _ConnectionString = "Data Source=" & databaseFile & ";MultipleActiveResultSets=True"
         Inner = New SqliteConnection(_ConnectionString)
     End Sub
 

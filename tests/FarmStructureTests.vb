@@ -22,12 +22,17 @@ Public Class FarmStructureTests
                 context.SubmitChanges()
             End Using
             Using context = db.Open()
+                ' Navigating while the query is still being read, as callers do.
+                Dim river As Paddock = Nothing
+                For Each paddock In context.Paddocks
+                    Assert.Equal("Northside", paddock.Farm.Organisation.OrganisationName)
+                    Assert.Equal({paddock.PaddockName & " A", paddock.PaddockName & " B"}, paddock.ManagementZones.Single().PaddockSections.Select(Function(s) s.PaddockSectionName).OrderBy(Function(n) n).ToArray())
+                    If paddock.PaddockName = "River" Then river = paddock
+                Next
                 Dim farm = context.Farms.Single()
-                Assert.Equal("Northside", farm.Organisation.OrganisationName)
+                Assert.Same(farm, river.Farm)
                 Assert.Same(farm, farm.Contact.Farms.Single())
-                Dim river = farm.Paddocks.Single(Function(p) p.PaddockName = "River")
                 Dim zone = river.ManagementZones.Single()
-                Assert.Equal({"River A", "River B"}, zone.PaddockSections.Select(Function(s) s.PaddockSectionName).OrderBy(Function(n) n).ToArray())
                 Assert.Same(river, zone.PaddockSections.First().ManagementZone.Paddock)
                 Assert.Equal("Winter", zone.SeasonYear.Ref_Season.Description)
                 Assert.Equal(2, zone.SeasonYear.PaddockPlans.Count)
