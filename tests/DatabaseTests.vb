@@ -3,7 +3,7 @@
 Public Class DatabaseTests
 
     Private Shared Function NewOrganisation(ByVal name As String) As Organisation
-        Return New Organisation With {.OrganisationName = name, .UniqueRefLocal = Guid.NewGuid(), .DateCreated = Date.Now, .DateModified = Date.Now}
+        Return Filled(New Organisation With {.OrganisationName = name})
     End Function
 
     <Fact>
@@ -47,12 +47,11 @@ Public Class DatabaseTests
     End Sub
 
     Private Shared Function NewLab(ByVal id As Integer, ByVal name As String) As Ref_Lab
-        Return New Ref_Lab With {.LabID = id, .LabName = name, .Active = True, .UpdateVer = New Binary(New Byte(7) {})}
+        Return Filled(New Ref_Lab With {.LabID = id, .LabName = name, .Active = True})
     End Function
 
     Private Shared Function Prelog(ByVal order As String, ByVal lab As Integer, ByVal created As Date, ByVal labTestID As Integer?) As LabTestPrelogged
-        Return New LabTestPrelogged With {.PurchaseOrderNo = order, .LabID = lab, .LabTestID = labTestID, .Description = "Sample",
-            .Barcode = "B" & created.Ticks, .UniqueRefLocal = Guid.NewGuid(), .DateCreated = created, .DateModified = created}
+        Return Filled(New LabTestPrelogged With {.PurchaseOrderNo = order, .LabID = lab, .LabTestID = labTestID, .Barcode = "B" & created.Ticks, .DateCreated = created})
     End Function
 
     <Fact>
