@@ -26,7 +26,7 @@ Public Class Ref_Sugar_NMineralisationIndex
 
     Private _LastUpdatedDate As Date
 
-    Private _NormalMineralN As Decimal
+    Private _NormalMineralN As Nullable(Of Decimal)
 
     Private _Ref_Sugar_AdjustedNRates As EntitySet(Of Ref_Sugar_AdjustedNRate)
 
@@ -142,12 +142,12 @@ Public Class Ref_Sugar_NMineralisationIndex
     End Property
 
     <Column(Storage:="_NormalMineralN", DbType:="Decimal(18,2)")> _
-    Public Property NormalMineralN() As Decimal
+    Public Property NormalMineralN() As Nullable(Of Decimal)
         Get
             Return Me._NormalMineralN
         End Get
-        Set(ByVal value As Decimal)
-            If (Me._NormalMineralN <> value) Then
+        Set(ByVal value As Nullable(Of Decimal))
+            If (Me._NormalMineralN.Equals(value) = False) Then
                 Me.SendPropertyChanging()
                 Me._NormalMineralN = value
                 Me.SendPropertyChanged("NormalMineralN")

@@ -26,7 +26,7 @@ Public Class Ref_SugarDistrict
 
     Private _LastUpdatedDate As Date
 
-    Private _GrassCropCredit As Decimal
+    Private _GrassCropCredit As Nullable(Of Decimal)
 
     <Global.System.Diagnostics.CodeAnalysis.SuppressMessageAttribute("Microsoft.Design", "CA1011")> Public Event PropertyChanging As PropertyChangingEventHandler Implements INotifyPropertyChanging.PropertyChanging
     <Global.System.Diagnostics.CodeAnalysis.SuppressMessageAttribute("Microsoft.Design", "CA1011")> Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
@@ -106,12 +106,12 @@ Public Class Ref_SugarDistrict
     End Property
 
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_GrassCropCredit", DbType:="Decimal(18,2)")>
-    Public Property GrassCropCredit() As Decimal
+    Public Property GrassCropCredit() As Nullable(Of Decimal)
         Get
             Return Me._GrassCropCredit
         End Get
-        Set(value As Decimal)
-            If ((Me._GrassCropCredit = value) = False) Then
+        Set(value As Nullable(Of Decimal))
+            If (Me._GrassCropCredit.Equals(value) = False) Then
                 Me.SendPropertyChanging()
                 Me._GrassCropCredit = value
                 Me.SendPropertyChanged("GrassCropCredit")

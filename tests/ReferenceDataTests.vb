@@ -62,6 +62,9 @@ Public Class ReferenceDataTests
                 context.SubmitChanges()
                 context.Ref_Sugar_Potassium_AppRates.InsertOnSubmit(Filled(New Ref_Sugar_Potassium_AppRate With {.SugarDistrictID = district.SugarDistrictID, .Sugar_CropClassID = ratoon.Sugar_CropClassID, .Base_Rate = 90D}))
                 context.SubmitChanges()
+                ' Both columns allow NULL; another writer of the database may leave them empty.
+                context.ExecuteCommand("UPDATE [dbo].[Ref_Sugar_NMineralisationIndex] SET [NormalMineralN] = NULL")
+                context.ExecuteCommand("UPDATE [dbo].[Ref_SugarDistrict] SET [GrassCropCredit] = NULL")
             End Using
             Using context = db.Open()
                 Dim cereal = context.Ref_CropTypes.Single()
@@ -96,11 +99,14 @@ Public Class ReferenceDataTests
                 Dim index = context.Ref_Sugar_NMineralisationIndexes.Single()
                 Assert.Same(index, index.Ref_Sugar_AdjustedNRates.Single().Ref_Sugar_NMineralisationIndex)
                 Assert.Same(index, index.Ref_Sugar_Sulphur_AppRates.Single().Ref_Sugar_NMineralisationIndex)
+                Assert.Null(index.NormalMineralN)
                 Dim sorption = context.Ref_Sugar_Phosphorus_SorptionClasses.Single()
                 Assert.Equal(2, sorption.Ref_Sugar_Phosphorus_AppRates.Count)
                 Assert.Same(sorption, sorption.Ref_Sugar_Phosphorus_AppRates.First().Ref_Sugar_Phosphorus_SorptionClass)
                 Dim potassium = context.Ref_Sugar_Potassium_AppRates.Single()
-                Assert.Equal("Burdekin", context.Ref_SugarDistricts.Single(Function(d) d.SugarDistrictID = potassium.SugarDistrictID).DistrictName)
+                Dim district = context.Ref_SugarDistricts.Single(Function(d) d.SugarDistrictID = potassium.SugarDistrictID)
+                Assert.Equal("Burdekin", district.DistrictName)
+                Assert.Null(district.GrassCropCredit)
                 Assert.Equal("Ratoon", context.Ref_Sugar_CropClasses.Single(Function(c) c.Sugar_CropClassID = potassium.Sugar_CropClassID).Description)
                 Assert.Equal("Plant cane", context.Ref_Sugar_PlantTypes.Single().Description)
 
