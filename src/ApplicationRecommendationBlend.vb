@@ -438,7 +438,7 @@ Public Class RecommendationBlend
     ''' <summary>
     ''' This association shares the RALVATECBlendID key column with RALVATEC_Blend.
     ''' </summary>
-    <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="RALVATEC_BlendIngredient_RecommendationBlend", Storage:="_RALVATEC_BlendIngredient", ThisKey:="RALVATECBlendID", OtherKey:="RALVATECBlendID", IsForeignKey:=true)>  _
+    <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="RALVATEC_BlendIngredient_RecommendationBlend", Storage:="_RALVATEC_BlendIngredient", ThisKey:="RALVATECBlendID", OtherKey:="RALVATECBlendIngredientID", IsForeignKey:=true)>  _
     Public Property RALVATEC_BlendIngredient() As RALVATEC_BlendIngredient
         Get
             Return Me._RALVATEC_BlendIngredient.Entity
@@ -457,7 +457,7 @@ Public Class RecommendationBlend
                 If ((Not (value) Is Nothing) _
                     = True) Then
                     value.RecommendationBlends.Add(Me)
-                    Me._RALVATECBlendID = value.RALVATECBlendID
+                    Me._RALVATECBlendID = value.RALVATECBlendIngredientID
                 Else
                     Me._RALVATECBlendID = CType(Nothing, System.Nullable(Of Integer))
                 End If

@@ -132,10 +132,10 @@ Public Class RALVATEC_BlendIngredient
     End Property
 
     ''' <summary>
-    ''' This joins on RALVATECBlendID rather than the primary key. Every row of the same blend
-    ''' therefore sees the same RecommendationBlend rows.
+    ''' This joins on this row's own key. A RecommendationBlend holds that key in its
+    ''' RALVATECBlendID column, so each row sees only its own RecommendationBlend rows.
     ''' </summary>
-    <Association(Name:="RALVATEC_BlendIngredient_RecommendationBlend", Storage:="_RecommendationBlends", ThisKey:="RALVATECBlendID", OtherKey:="RALVATECBlendID")> _
+    <Association(Name:="RALVATEC_BlendIngredient_RecommendationBlend", Storage:="_RecommendationBlends", ThisKey:="RALVATECBlendIngredientID", OtherKey:="RALVATECBlendID")> _
     Public Property RecommendationBlends() As System.Data.Linq.EntitySet(Of RecommendationBlend)
         Get
             Return Me._RecommendationBlends
